@@ -26,7 +26,7 @@ Partial Class Form1
         Me.ListBox1 = New System.Windows.Forms.ListBox()
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.Bt_COM = New System.Windows.Forms.Button()
-        Me.SerialPort1 = New System.IO.Ports.SerialPort(Me.components)
+        Me.SerialPort1 = New PolledSerialPort(Me.components)
         Me.Tx_COM = New System.Windows.Forms.TextBox()
         Me.ListFile = New System.Windows.Forms.ListBox()
         Me.ListData = New System.Windows.Forms.ListBox()
@@ -162,6 +162,7 @@ Partial Class Form1
         'ListFile
         '
         Me.ListFile.Font = New System.Drawing.Font("ＭＳ ゴシック", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.ListFile.DisplayMember = "Name"
         Me.ListFile.FormattingEnabled = True
         Me.ListFile.ItemHeight = 12
         Me.ListFile.Location = New System.Drawing.Point(8, 33)
@@ -1088,7 +1089,7 @@ Partial Class Form1
     Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
     Friend WithEvents Bt_COM As System.Windows.Forms.Button
-    Friend WithEvents SerialPort1 As System.IO.Ports.SerialPort
+    Friend WithEvents SerialPort1 As PolledSerialPort
     Friend WithEvents Tx_COM As System.Windows.Forms.TextBox
     Friend WithEvents ListFile As System.Windows.Forms.ListBox
     Friend WithEvents ListData As System.Windows.Forms.ListBox

@@ -22,7 +22,7 @@ Public Class Form1
         Lb_com2.Text = 0   '確認用アクティブシリアルポート数
         Lb_com3.Text = 0   '選択されたシリアルポート名
         ' FromFile throws if the image is missing from the images folder under the start-up path.
-        Bt_COM.Image = System.Drawing.Bitmap.FromFile(Application.StartupPath & "\images\S_off.gif")
+        Bt_COM.Image = System.Drawing.Bitmap.FromFile(Application.StartupPath & "/images/S_off.gif")
         Lb_Henkan.Text = ""            'IC-R6制御用に、工程１で変換された文字列を格納
         Lb_Henkan2.Text = ""           'IC-R6制御用に、工程２で変換された文字列を格納
         ' These labels serve as the state of the receive parser. Integer values become text, and
@@ -137,7 +137,7 @@ Public Class Form1
             SerialPort1.Parity = IO.Ports.Parity.None '通信パリティ（パリティなし）
 
             ' The "on" image is set before Open and restored in the Catch if Open fails.
-            Bt_COM.Image = System.Drawing.Bitmap.FromFile(Application.StartupPath & "\images\S_on.gif")
+            Bt_COM.Image = System.Drawing.Bitmap.FromFile(Application.StartupPath & "/images/S_on.gif")
 
             Try
                 SerialPort1.Open()
@@ -151,11 +151,11 @@ Public Class Form1
 
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "エラー")
-                Bt_COM.Image = System.Drawing.Bitmap.FromFile(Application.StartupPath & "\images\S_off.gif")
+                Bt_COM.Image = System.Drawing.Bitmap.FromFile(Application.StartupPath & "/images/S_off.gif")
             End Try
 
         ElseIf SerialPort1.IsOpen = True Then
-            Bt_COM.Image = System.Drawing.Bitmap.FromFile(Application.StartupPath & "\images\S_off.gif")
+            Bt_COM.Image = System.Drawing.Bitmap.FromFile(Application.StartupPath & "/images/S_off.gif")
 
             Try
                 SerialPort1.Close()
@@ -427,14 +427,14 @@ Public Class Form1
         ListFile.Items.Clear()  'ファイルのリストBoxをクリア
         ' The folder is resolved against the current directory, while images use
         ' Application.StartupPath. GetFiles throws if the folder does not exist.
-        Dim DIRpath As System.IO.DirectoryInfo = New System.IO.DirectoryInfo("Data")
+        Dim DIRpath As System.IO.DirectoryInfo = New System.IO.DirectoryInfo("data")
         Me.ListFile.Items.AddRange(DIRpath.GetFiles())
     End Sub
 
     'ファイル内データ表示
     Private Sub ファイル内データ表示()
         Dim f As String = FileName.Text
-        Dim fL As String = "data\" & f
+        Dim fL As String = "data/" & f
         Dim Line() As String    '読み込み用バッファ（一行分）
         Dim Dsp As String       '表示（ListData.Items.Add用）
 
@@ -977,7 +977,7 @@ Public Class Form1
             T2C1.Text = "0"
 
             'ボタン表示
-            Bt_COM.Image = System.Drawing.Bitmap.FromFile(Application.StartupPath & "\images\S_off.gif")
+            Bt_COM.Image = System.Drawing.Bitmap.FromFile(Application.StartupPath & "/images/S_off.gif")
 
             Try
                 SerialPort1.Close()
@@ -999,7 +999,7 @@ Public Class Form1
             MessageBox.Show("ファイル名を入力して下さい", "エラー")
         Else
             'ファイルの作成
-            Dim sw As System.IO.StreamWriter = File.AppendText("data\" & FileNameX & ".csv")
+            Dim sw As System.IO.StreamWriter = File.AppendText("data/" & FileNameX & ".csv")
             ' AppendText creates the file if it is missing and keeps existing content. Closing at
             ' once releases the handle so the file can be read or deleted.
             sw.Close()
@@ -1018,12 +1018,12 @@ Public Class Form1
             Exit Sub
         End If
 
-        ' FileName.Text is the file last chosen through ListFile, joined to "data\" without adding
+        ' FileName.Text is the file last chosen through ListFile, joined to "data/" without adding
         ' ".csv".
         Dim FileNameX As String = FileName.Text
 
         'ファイルの削除
-        File.Delete("data\" & FileNameX)
+        File.Delete("data/" & FileNameX)
         ListData.Items.Clear()  'データをクリア
         ファイル名表示()
         FileName2.Text = "選択中のファイル：　"
@@ -1047,7 +1047,7 @@ Public Class Form1
         Dim StrData As String = St1 & "," & St2 & "," & St3
 
         Dim FN1 As String = FileName.Text     '選択中のcsvファイル名
-        Dim FN2 As String = "data\" & FN1
+        Dim FN2 As String = "data/" & FN1
         Dim WritePath As String = FN2
         ' Must match the Shift_JIS used by the reader, or names outside ASCII will not read back.
         Dim enc As System.Text.Encoding = System.Text.Encoding.GetEncoding("Shift_JIS")
@@ -1071,7 +1071,7 @@ Public Class Form1
 
         'ファイル内容を書き直すロジック
         Dim FN1 As String = FileName.Text     '選択中のcsvファイル名
-        Dim FN2 As String = "data\" & FN1
+        Dim FN2 As String = "data/" & FN1
 
         'ファイルの削除
         File.Delete(FN2)
