@@ -88,6 +88,7 @@ Public Class ReceiverJobsTests
             Assert.Equal(Pixel(ImageFile("S_off.gif")), Pixel(Form.Bt_COM.Image))
         Finally
             line.Kill()
+            File.Delete("/dev/ttyUSB1")
         End Try
     End Sub
 
@@ -135,9 +136,10 @@ Public Class ReceiverJobsTests
         ConnectToReceiver()
         Dim codes() As String = {"43 00", "43 01", "43 02", "4B 00", "4B 01", "4B 02", "4C 00", "4C 01", "54 00", "54 01", "54 02", "54 03"}
         For i As Integer = 0 To codes.Length - 1
+            Dim code As String = codes(i)
             Form.ComboBox1.SelectedIndex = i
             Form.sw4.PerformClick()
-            Assert.True(WaitFor(Function() LastTook("16") = codes(i)), Form.ComboBox1.Text)
+            Assert.True(WaitFor(Function() LastTook("16") = code), Form.ComboBox1.Text)
         Next
     End Sub
 
