@@ -8,10 +8,14 @@ Public Class ReceiverJobsTests
     Private Const Run As String = "/tmp/receiver/"
     Private LogMark As Long
 
-    Private Sub Connect(Optional ByVal port As String = "/dev/ttyUSB0")
+    Private Sub ChoosePort(ByVal port As String)
         ShowForm()
         Assert.True(WaitFor(Function() Form.ListBox1.Items.Contains(port)))
         ClickRow(Form.ListBox1, Form.ListBox1.Items.IndexOf(port))
+    End Sub
+
+    Private Sub Connect(Optional ByVal port As String = "/dev/ttyUSB0")
+        ChoosePort(port)
         LogMark = New FileInfo(Run & "log").Length
         Form.Bt_COM.PerformClick()
         Assert.Equal(port & " 接続中", Form.Tx_COM.Text)
@@ -30,9 +34,9 @@ Public Class ReceiverJobsTests
         End Using
     End Function
 
-    'The data of the last frame with this command that the receiver took.
-    Private Function LastTook(ByVal command As String) As String
-        Dim frames = Text.RegularExpressions.Regex.Matches(Took(), "<< FE FE 7E E0 " & command & " ([0-9A-F ]+) FD")
+    'The data of the last frame with this command that the receiver took (or, with ">> FE FE E0 7E ", sent).
+    Private Function LastTook(ByVal command As String, Optional ByVal head As String = "<< FE FE 7E E0 ") As String
+        Dim frames = Text.RegularExpressions.Regex.Matches(Took(), head & command & " ([0-9A-F ]+) FD")
         Return If(frames.Count = 0, "", frames(frames.Count - 1).Groups(1).Value)
     End Function
 
@@ -44,17 +48,15 @@ Public Class ReceiverJobsTests
 
     <Fact>
     Public Sub Ports_ListTheLine_ClickChoosesIt()
-        ShowForm()
-        Assert.True(WaitFor(Function() Form.ListBox1.Items.Contains("/dev/ttyUSB0")))
-        ClickRow(Form.ListBox1, Form.ListBox1.Items.IndexOf("/dev/ttyUSB0"))
+        ChoosePort("/dev/ttyUSB0")
         Assert.Equal("/dev/ttyUSB0", Form.Lb_com3.Text)
     End Sub
 
     <Fact>
     Public Sub Connect_ShowsWhatReceiverHolds_SecondClickCloses()
         ConnectToReceiver()
-        Dim reply() As String = Took().Split({vbLf}, StringSplitOptions.None).First(Function(l) l.StartsWith(">> FE FE E0 7E 03")).Split(" "c)
-        Assert.Equal((reply(10) & reply(9)).TrimStart("0"c) & "." & reply(8) & reply(7) & " MHz", Form.Tx_P02.Text)
+        Dim freq() As String = LastTook("03", ">> FE FE E0 7E ").Split(" "c)
+        Assert.Equal((freq(4) & freq(3)).TrimStart("0"c) & "." & freq(2) & freq(1) & " MHz", Form.Tx_P02.Text)
         Assert.Contains(Form.Tx_P01.Text, {"AM", "FM", "WFM"})
         Assert.Matches("^音量： \d\d/39$", Form.Tx_P04.Text)
         Assert.Equal(Pixel(ImageFile("S_on.gif")), Pixel(Form.Bt_COM.Image))
