@@ -142,6 +142,7 @@ Public Class Form1
             Try
                 SerialPort1.Open()
                 Tx_COM.Text = Lb_com3.Text & " 接続中"
+                T2C2.Text = "0"
                 Timer2.Enabled = True
 
                 ' This first request both fills the display and, through T2C2, proves the link to

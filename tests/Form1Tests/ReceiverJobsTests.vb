@@ -9,7 +9,7 @@ Public Class ReceiverJobsTests
     Private LogMark As Long
 
     Private Sub ChoosePort(ByVal port As String)
-        ShowForm()
+        If Form Is Nothing Then ShowForm()
         Assert.True(WaitFor(Function() Form.ListBox1.Items.Contains(port)))
         ClickRow(Form.ListBox1, Form.ListBox1.Items.IndexOf(port))
     End Sub
@@ -79,6 +79,12 @@ Public Class ReceiverJobsTests
 
     <Fact>
     Public Sub Connect_WithNoReceiverOnTheLine_ClosesAfterTwoSeconds()
+        'An earlier connect that tuned once must not count as this line's answer.
+        ConnectToReceiver()
+        Form.op1f.Text = "145" : Form.op1r.Text = "5"
+        Form.op1.PerformClick()
+        Expect("145.5000 MHz", Function() Form.Tx_P02.Text)
+        Form.Bt_COM.PerformClick()
         Dim line As Process = Process.Start("socat", "pty,raw,echo=0,link=/dev/ttyUSB1 pty,raw,echo=0")
         Try
             Connect("/dev/ttyUSB1")
