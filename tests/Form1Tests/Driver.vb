@@ -7,7 +7,7 @@
 Public MustInherit Class Driver
     Implements IDisposable
 
-    Protected ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+    Private ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
     Protected ReadOnly Boxes As New List(Of String)
     Protected Form As Form1
     Private ReadOnly BoxCloser As New Timer With {.Interval = 50}
@@ -48,7 +48,7 @@ Public MustInherit Class Driver
         Assert.Equal(expected, actual())
     End Sub
 
-    Protected Sub Xdo(ByVal args As String)
+    Private Sub Xdo(ByVal args As String)
         Process.Start("xdotool", args).WaitForExit()
         WaitFor(Function() False, 0.2)
     End Sub
@@ -75,7 +75,7 @@ Public MustInherit Class Driver
         Return Image.FromFile(Path.Combine(Application.StartupPath, "images", name))
     End Function
 
-    Public Overridable Sub Dispose() Implements IDisposable.Dispose
+    Public Sub Dispose() Implements IDisposable.Dispose
         WaitFor(Function() False, 0.3)
         If Form IsNot Nothing Then Form.Dispose()
         BoxCloser.Dispose()
