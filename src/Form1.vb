@@ -136,7 +136,9 @@ Public Class Form1
             SerialPort1.BaudRate = "9600"             '通信速度
             SerialPort1.Parity = IO.Ports.Parity.None '通信パリティ（パリティなし）
 
-            ' The "on" image is set before Open and restored in the Catch if Open fails.
+            ' The "on" image is set before Open and restored in the Catch if Open fails. Each image
+            ' replaced is disposed, which releases its file and GDI handle.
+            Bt_COM.Image.Dispose()
             Bt_COM.Image = System.Drawing.Bitmap.FromFile(Application.StartupPath & "/images/S_on.gif")
 
             Try
@@ -152,10 +154,12 @@ Public Class Form1
 
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "エラー")
+                Bt_COM.Image.Dispose()
                 Bt_COM.Image = System.Drawing.Bitmap.FromFile(Application.StartupPath & "/images/S_off.gif")
             End Try
 
         ElseIf SerialPort1.IsOpen = True Then
+            Bt_COM.Image.Dispose()
             Bt_COM.Image = System.Drawing.Bitmap.FromFile(Application.StartupPath & "/images/S_off.gif")
 
             Try
@@ -234,8 +238,9 @@ Public Class Form1
         Dim DataBuf As Byte()   '受信データバッファ用
         Dim RxSize As Integer   '受信データサイズ
 
-        ' Rx_Main touches form controls, so each byte is passed through Invoke to the UI thread.
-        ' Invoke waits for each call, which keeps the bytes in arrival order.
+        ' Rx_Main touches form controls, so each byte is passed through BeginInvoke to the UI
+        ' thread. The calls are queued in arrival order and not waited for, so a Close on the UI
+        ' thread never waits on this thread while this thread waits on the UI thread.
         Dim MyDele As MyDelegate = New MyDelegate(AddressOf Rx_Main)
         ' BytesToRead can be 0. ReDim with -1 then gives an empty buffer and the loop does
         ' nothing.
@@ -247,9 +252,7 @@ Public Class Form1
             SerialPort1.Read(DataBuf, 0, RxSize)
 
             For n As Integer = 0 To DataBuf.Length - 1
-                ' Errors raised while a byte is handled come back through Invoke and are dropped
-                ' by the empty Catch.
-                Me.Invoke(MyDele, DataBuf(n))
+                Me.BeginInvoke(MyDele, DataBuf(n))
             Next n
 
         Catch ex As Exception
@@ -441,64 +444,72 @@ Public Class Form1
 
         'csvファイルを読み込む
         Dim parser As New Microsoft.VisualBasic.FileIO.TextFieldParser(fL, System.Text.Encoding.GetEncoding("Shift_JIS"))
-        parser.SetDelimiters(",")
+        Try
+            parser.SetDelimiters(",")
 
-        ' First pass counts rows only. The file is read a second time to fill DSP1 once its size
-        ' is known.
-        Dim r As Integer = 0  '行数
-        Dim s As Integer = 0  '列数
+            ' First pass counts rows only. The file is read a second time to fill DSP1 once its size
+            ' is known.
+            Dim r As Integer = 0  '行数
+            Dim s As Integer = 0  '列数
 
-        Do Until parser.EndOfData = True
-            Line = parser.ReadFields() '読み込み
+            Do Until parser.EndOfData = True
+                Line = parser.ReadFields() '読み込み
 
-            ' s is overwritten on every row, so the column count comes from the last row. Every
-            ' row needs at least that many fields, and at least three, or the second pass throws.
-            s = Line.Length
-            r = r + 1
+                ' s is overwritten on every row, so the column count comes from the last row. Every
+                ' row needs at least that many fields, and at least three, or the second pass throws.
+                s = Line.Length
+                r = r + 1
 
-        Loop
+            Loop
 
-        parser.Close()
-        ' r becomes the last row index, not the row count. With 5 rows, Lb_DataCount is 4 and DSP1
-        ' is (4, 2). An empty file gives -1 and an empty list.
-        r = r - 1
-        Lb_DataCount.Text = r
+            parser.Close()
+            ' r becomes the last row index, not the row count. With 5 rows, Lb_DataCount is 4 and DSP1
+            ' is (4, 2). An empty file gives -1 and an empty list.
+            r = r - 1
+            Lb_DataCount.Text = r
 
-        s = s - 1
+            s = s - 1
 
-        ReDim DSP1(r, s)
-        Dim u As Integer = 0
+            ReDim DSP1(r, s)
+            Dim u As Integer = 0
 
 
-        parser = New Microsoft.VisualBasic.FileIO.TextFieldParser(fL, System.Text.Encoding.GetEncoding("Shift_JIS"))
-        parser.SetDelimiters(",")
+            parser = New Microsoft.VisualBasic.FileIO.TextFieldParser(fL, System.Text.Encoding.GetEncoding("Shift_JIS"))
+            parser.SetDelimiters(",")
 
-        Dim v As Integer = 0
+            Dim v As Integer = 0
 
-        Do Until parser.EndOfData = True
-            Line = parser.ReadFields() '読み込み
+            Do Until parser.EndOfData = True
+                Line = parser.ReadFields() '読み込み
 
-            For v = 0 To s
-                If v = 0 Then
-                    Line(v) = Line(v).PadLeft(4, "0"c)
-                    DSP1(u, v) = Line(v)
-                ElseIf v = 1 Then
-                    Line(v) = Line(v).PadRight(4, "0"c)
-                    DSP1(u, v) = Line(v)
-                ElseIf v = 2 Then
-                    DSP1(u, v) = Line(v)
-                End If
-            Next
+                For v = 0 To s
+                    If v = 0 Then
+                        Line(v) = Line(v).PadLeft(4, "0"c)
+                        DSP1(u, v) = Line(v)
+                    ElseIf v = 1 Then
+                        Line(v) = Line(v).PadRight(4, "0"c)
+                        DSP1(u, v) = Line(v)
+                    ElseIf v = 2 Then
+                        DSP1(u, v) = Line(v)
+                    End If
+                Next
 
-            Dsp = "[" & DSP1(u, 0) & "." & DSP1(u, 1) & "MHz]　" & DSP1(u, 2)
-            ' ListData rows are added in file order, so a ListData index is also a DSP1 row index.
-            ' The click, move and delete handlers rely on this.
-            ListData.Items.Add(Dsp)
-            u = u + 1
+                Dsp = "[" & DSP1(u, 0) & "." & DSP1(u, 1) & "MHz]　" & DSP1(u, 2)
+                ' ListData rows are added in file order, so a ListData index is also a DSP1 row index.
+                ' The click, move and delete handlers rely on this.
+                ListData.Items.Add(Dsp)
+                u = u + 1
 
-        Loop
+            Loop
 
-        parser.Close()
+        Catch ex As Exception
+            ' A row with too few fields, or a line that is not CSV, ends the reading here. No part
+            ' of the list stays, so no row deletion rewrites the file from a part of it.
+            ListData.Items.Clear()
+            MessageBox.Show(ex.Message, "エラー")
+        Finally
+            parser.Close()
+        End Try
     End Sub
     'End Private Sub ファイル内データ表示()
 
@@ -978,6 +989,7 @@ Public Class Form1
             T2C1.Text = "0"
 
             'ボタン表示
+            Bt_COM.Image.Dispose()
             Bt_COM.Image = System.Drawing.Bitmap.FromFile(Application.StartupPath & "/images/S_off.gif")
 
             Try
@@ -1053,7 +1065,7 @@ Public Class Form1
         ' Must match the Shift_JIS used by the reader, or names outside ASCII will not read back.
         Dim enc As System.Text.Encoding = System.Text.Encoding.GetEncoding("Shift_JIS")
         Dim sw As New System.IO.StreamWriter(WritePath, True, enc)
-        sw.WriteLine(StrData, True, enc)
+        sw.WriteLine(StrData)
         sw.Close()
 
         ListData.Items.Clear()  'データをクリア
@@ -1074,27 +1086,33 @@ Public Class Form1
         Dim FN1 As String = FileName.Text     '選択中のcsvファイル名
         Dim FN2 As String = "data/" & FN1
 
-        'ファイルの削除
-        File.Delete(FN2)
-
         Dim enc As System.Text.Encoding = System.Text.Encoding.GetEncoding("Shift_JIS")
-        ' The file was just deleted, so this append writer starts an empty file. Rows come back in
-        ' their padded form, e.g. "0120,5000,name".
-        Dim sw As New System.IO.StreamWriter(FN2, True, enc)
+        ' The rows are written to a new file beside the old one, which takes its place only once
+        ' all are written, so a failure leaves the old file whole. Rows come back in their padded
+        ' form, e.g. "0120,5000,name".
+        Dim NewPath As String = FN2 & ".new"
+        Dim sw As New System.IO.StreamWriter(NewPath, False, enc)
 
         Dim i As Integer
         ' DSP1 and ListData must still describe the file on disk, since the file is rebuilt from
         ' DSP1, not reread.
-        For i = 0 To DataCou - 1
-            If i = SelNum Then
-                'スキップ
-            Else
-                Dim StrD As String = ""
-                StrD = DSP1(i, 0) & "," & DSP1(i, 1) & "," & DSP1(i, 2)
-                sw.WriteLine(StrD, True, enc)
-            End If
-        Next
-        sw.Close()
+        Try
+            For i = 0 To DataCou - 1
+                If i = SelNum Then
+                    'スキップ
+                Else
+                    Dim StrD As String = ""
+                    StrD = DSP1(i, 0) & "," & DSP1(i, 1) & "," & DSP1(i, 2)
+                    sw.WriteLine(StrD)
+                End If
+            Next
+        Finally
+            sw.Close()
+        End Try
+
+        'ファイルの削除
+        File.Delete(FN2)
+        File.Move(NewPath, FN2)
 
         ListData.Items.Clear()  'データをクリア
         ファイル内データ表示()
@@ -1116,10 +1134,12 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' KeyPreview is set in Form1_Load, so these letters act here even while a text box has focus,
-    ''' and the key still reaches the text box.
+    ''' KeyPreview is set in Form1_Load, so the form sees every key first. While a text box has
+    ''' focus the letters only type into it.
     ''' </summary>
     Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If TypeOf ActiveControl Is TextBox Then Exit Sub
+
         If e.KeyCode = Keys.Z Then
             DataUP()
             Bt_Data_UP.BackColor = Color.Lime

@@ -94,21 +94,26 @@ Public Class FileJobsTests
         Assert.Equal("0120,500,東京" & Environment.NewLine, File.ReadAllText("data/air.csv", ShiftJis))
         Assert.Equal({"[0120.5000MHz]　東京"}, Form.ListData.Items.Cast(Of String)())
 
+        'A name is stored as it is typed, braces too.
+        Form.Tx_name2c.Text = "{羽田}"
+        Form.Bt_name2.PerformClick()
+        Assert.Equal({"0120,500,東京", "0120,500,{羽田}"}, File.ReadAllLines("data/air.csv", ShiftJis))
+
         Form.Bt_name2C.PerformClick()
         Assert.Equal("", Form.Tx_name2a.Text & Form.Tx_name2b.Text & Form.Tx_name2c.Text)
     End Sub
 
     <Fact>
     Public Sub DeleteEntry_RewritesFileWithoutIt_NothingChosenSaysSo()
-        ShowFile("air.csv", "120,5,a", "145,25,b", "433,92,c")
+        ShowFile("air.csv", "120,5,a", "145,25,b", "433,92,{c}")
         Form.TabControl1.SelectedTab = Form.TabPage2
         Form.Bt_name2D.PerformClick()
         Assert.Equal({"エラー: 削除するデータがありません"}, Boxes)
 
         ClickRow(Form.ListData, 1)
         Form.Bt_name2D.PerformClick()
-        Assert.Equal({"0120,5000,a", "0433,9200,c"}, File.ReadAllLines("data/air.csv", ShiftJis))
-        Assert.Equal({"[0120.5000MHz]　a", "[0433.9200MHz]　c"}, Form.ListData.Items.Cast(Of String)())
+        Assert.Equal({"0120,5000,a", "0433,9200,{c}"}, File.ReadAllLines("data/air.csv", ShiftJis))
+        Assert.Equal({"[0120.5000MHz]　a", "[0433.9200MHz]　{c}"}, Form.ListData.Items.Cast(Of String)())
     End Sub
 
 End Class

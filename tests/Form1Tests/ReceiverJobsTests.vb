@@ -211,6 +211,13 @@ Public Class ReceiverJobsTests
         Assert.Equal(0, Form.ListData.SelectedIndex)
         Form.Bt_File_UP.PerformClick()
         Assert.Equal("a.csv", Form.FileName.Text)
+
+        'In a text box the letters are only typed.
+        Form.TabControl1.SelectedTab = Form.TabPage2
+        ClickAt(Form.CSV_FileName, 5, 5)
+        Key("s")
+        Assert.Equal("s", Form.CSV_FileName.Text)
+        Assert.Equal("a.csv", Form.FileName.Text)
     End Sub
 
 End Class
