@@ -311,7 +311,6 @@ Public Class Form1
     Private Sub Rx_Main(ByVal SP1Data As Integer)
         Dim RX_Byte As Byte      '受信データ（SP1Dataの変換用）
         Dim RX_HEX As String     '受信データ（CSDに代入）を文字列に変換
-        Dim rtn1 As String
 
         ' Buffers are cleared on the byte after FD rather than at FD itself, so the FD handlers
         ' below can still read the complete Data2. Data1 and Data2 hold hex text for the current
@@ -329,9 +328,7 @@ Public Class Form1
         RX_HEX = Hex(RX_Byte)  '１バイトを１文字に変換
         RX_HEX = RX_HEX.PadLeft(2, "0"c)
 
-        rtn1 = Data1.Text
-        rtn1 = rtn1 & RX_HEX
-        Data1.Text = rtn1
+        Data1.Text = Data1.Text & RX_HEX
 
         '-----------------
         If Flag2.Text = "0" Then
@@ -366,9 +363,7 @@ Public Class Form1
                 Lb_Henkan2.Text = "FEFE7EE004FD"
                 文字列の送信２()
             Else
-                Dim rtn1A As String = Data2.Text
-                rtn1A = rtn1A & RX_HEX
-                Data2.Text = rtn1A
+                Data2.Text = Data2.Text & RX_HEX
             End If
 
         ElseIf Flag2.Text = "2" Then   'AM,FM,WFM 受信待ち
@@ -384,9 +379,7 @@ Public Class Form1
             ElseIf Data2.Text = "0601" Then  'WFM：0601
                 End1.Text = "WFM"
             Else
-                Dim rtn2A As String = Data2.Text
-                rtn2A = rtn2A & RX_HEX
-                Data2.Text = rtn2A
+                Data2.Text = Data2.Text & RX_HEX
             End If
 
             If RX_HEX = "FD" Then      '受信完了
@@ -402,9 +395,7 @@ Public Class Form1
                 音量表示()
                 テキスト表示()
             Else
-                Dim rtn3A As String = Data2.Text
-                rtn3A = rtn3A & RX_HEX
-                Data2.Text = rtn3A
+                Data2.Text = Data2.Text & RX_HEX
             End If
 
         ElseIf Flag2.Text = "4" Then
@@ -1061,10 +1052,9 @@ Public Class Form1
 
         Dim FN1 As String = FileName.Text     '選択中のcsvファイル名
         Dim FN2 As String = "data/" & FN1
-        Dim WritePath As String = FN2
         ' Must match the Shift_JIS used by the reader, or names outside ASCII will not read back.
         Dim enc As System.Text.Encoding = System.Text.Encoding.GetEncoding("Shift_JIS")
-        Dim sw As New System.IO.StreamWriter(WritePath, True, enc)
+        Dim sw As New System.IO.StreamWriter(FN2, True, enc)
         sw.WriteLine(StrData)
         sw.Close()
 
@@ -1101,8 +1091,7 @@ Public Class Form1
                 If i = SelNum Then
                     'スキップ
                 Else
-                    Dim StrD As String = ""
-                    StrD = DSP1(i, 0) & "," & DSP1(i, 1) & "," & DSP1(i, 2)
+                    Dim StrD As String = DSP1(i, 0) & "," & DSP1(i, 1) & "," & DSP1(i, 2)
                     sw.WriteLine(StrD)
                 End If
             Next
@@ -1190,7 +1179,6 @@ Public Class Form1
     'データ：１つUP
     Private Sub DataUP()
         Dim SelNum As Integer = ListData.SelectedIndex
-        Dim DataCou As Integer = ListData.Items.Count
 
         If SelNum = -1 Then Exit Sub
         SelNum = SelNum - 1
@@ -1300,7 +1288,6 @@ Public Class Form1
     'ListFile UP
     Private Sub ListUP()
         Dim SelNum As Integer = ListFile.SelectedIndex
-        Dim FileNum As Integer = ListFile.Items.Count
 
         If SelNum = -1 Then Exit Sub
         SelNum = SelNum - 1
