@@ -1,4 +1,4 @@
-' Stand-in receiver (a device: plain, not rebuilt). It sits on the far end of the serial line
+' Stand-in receiver. It sits on the far end of the serial line
 ' and answers the CI-V frames that Form1 sends to address 7E from E0, keeping frequency (5 BCD
 ' bytes, lowest first), mode (02 AM, 05 FM, 06 WFM, filter 01), AF level (2 BCD bytes) and the
 ' 16 xx settings. Its front panel is its standard input: a line such as 145.0000 or AM/FM/WFM

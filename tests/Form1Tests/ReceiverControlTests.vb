@@ -1,8 +1,9 @@
 ''' <summary>
-''' The serial jobs, against the stand-in receiver that stubs/receiver.sh puts on /dev/ttyUSB0.
+''' Control of the receiver over the serial line, against the stand-in receiver that
+''' stubs/receiver.sh puts on /dev/ttyUSB0.
 ''' Took() is what the receiver logged since this test connected.
 ''' </summary>
-Public Class ReceiverJobsTests
+Public Class ReceiverControlTests
     Inherits Driver
 
     Private Const Run As String = "/tmp/receiver/"

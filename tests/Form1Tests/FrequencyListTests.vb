@@ -1,5 +1,5 @@
-''' <summary>The start and the frequency-list jobs; no receiver is needed.</summary>
-Public Class FileJobsTests
+''' <summary>The start and the frequency lists; no receiver is needed.</summary>
+Public Class FrequencyListTests
     Inherits Driver
 
     Private Shared ReadOnly ShiftJis As Text.Encoding = Text.Encoding.GetEncoding("Shift_JIS")
